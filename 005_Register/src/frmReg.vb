@@ -1,0 +1,60 @@
+Imports Microsoft.Win32.Registry
+Imports System.IO.Directory
+Imports mshtml
+Imports System.Windows.Forms.AxHost
+Imports AxSHDocVw.AxWebBrowser
+
+Public Class frmReg
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+
+    End Sub
+
+    Private Sub frmReg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.ProgressBar1.Value = 0
+    End Sub
+    Private Sub AxWebBrowser1_ProgressChange(ByVal sender As Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_ProgressChangeEvent) Handles AxWebBrowser1.ProgressChange
+        ' Maximum is set before Value so a progress above the old maximum is accepted.
+        Me.ProgressBar1.Maximum = e.progressMax
+        Me.ProgressBar1.Value = e.progress
+    End Sub
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' Only a /relaunch argument restarts clientutility.exe from this program's folder; the
+        ' exit happens either way.
+        If relaunchCU = True Then
+            Shell(Application.StartupPath + "\clientutility.exe", AppWinStyle.NormalFocus)
+        End If
+        Application.Exit()
+    End Sub
+    Private Sub AxWebBrowser1_DocumentComplete(ByVal sender As System.Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_DocumentCompleteEvent) Handles AxWebBrowser1.DocumentComplete
+
+        Dim htmldoc As HTMLDocument
+        Dim htmleleColl As IHTMLElementCollection
+        Dim HTMLtable As IHTMLElement
+
+        htmldoc = CType(Me.AxWebBrowser1.Document, HTMLDocument)
+        htmleleColl = CType(CType(htmldoc, DispHTMLDocument).all.tags("TBODY"), IHTMLElementCollection)
+
+        ' The title is reached through the first TBODY, so the loaded page must contain a table.
+        HTMLtable = CType(htmleleColl.item(, 0), IHTMLElement)
+
+        ' Val reads only leading digits, so "1234 Registered" gives 1234 and a non-numeric title
+        ' gives 0.
+        dbnum = CInt(Val(HTMLtable.document.title))
+
+        ' Waits at most 60 milliseconds for setreg.exe before the handler returns.
+        Shell("setreg.exe /regitem=regnum /regvalue=" & dbnum & " /regpath=" & sRegPath, AppWinStyle.Hide, True, 60)
+
+    End Sub
+
+    Private Sub AxWebBrowser1_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles AxWebBrowser1.Enter
+
+    End Sub
+
+End Class

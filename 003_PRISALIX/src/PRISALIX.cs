@@ -7,23 +7,38 @@ namespace PRISALIX
 {
 	#region MultiCastDelegate(s)
 
-	[TypeLibType((short)0x0010)]
 	[ComVisible(false)]
 	public delegate void __SMTPSession_ErrorSMTPEventHandler([In] short Number, [In, Out, MarshalAs(UnmanagedType.BStr)] ref string Description);
 
-	[TypeLibType((short)0x0010)]
 	[ComVisible(false)]
 	public delegate void __SMTPSession_CloseSMTPEventHandler();
 
-	[TypeLibType((short)0x0010)]
 	[ComVisible(false)]
 	public delegate void __SMTPSession_SendSMTPEventHandler();
 
-	[TypeLibType((short)0x0010)]
 	[ComVisible(false)]
 	public delegate void __SMTPSession_ConnectSMTPEventHandler();
 
 	#endregion MultiCastDelegate(s)
+
+	#region __SMTPSession_Event
+
+	/// <summary>
+	/// The component's event interface: a handler added here goes to __SMTPSession_EventProvider,
+	/// which advises a sink on the component's __SMTPSession connection point.
+	/// </summary>
+	[ComEventInterface(typeof(__SMTPSession), typeof(__SMTPSession_EventProvider))]
+	[TypeLibType((short)0x0010)]
+	[ComVisible(false)]
+	public interface __SMTPSession_Event
+	{
+		event __SMTPSession_ErrorSMTPEventHandler ErrorSMTP;
+		event __SMTPSession_CloseSMTPEventHandler CloseSMTP;
+		event __SMTPSession_SendSMTPEventHandler SendSMTP;
+		event __SMTPSession_ConnectSMTPEventHandler ConnectSMTP;
+	}
+
+	#endregion
 
 	#region __SMTPSession_SinkHelper
 
@@ -269,6 +284,37 @@ namespace PRISALIX
 			m_ConnectionPointContainer = (System.Runtime.InteropServices.UCOMIConnectionPointContainer)ContainerObject;
 		}
 
+		event __SMTPSession_ErrorSMTPEventHandler __SMTPSession_Event.ErrorSMTP { add { add_ErrorSMTP(value); } remove { remove_ErrorSMTP(value); } }
+		event __SMTPSession_CloseSMTPEventHandler __SMTPSession_Event.CloseSMTP { add { add_CloseSMTP(value); } remove { remove_CloseSMTP(value); } }
+		event __SMTPSession_SendSMTPEventHandler __SMTPSession_Event.SendSMTP { add { add_SendSMTP(value); } remove { remove_SendSMTP(value); } }
+		event __SMTPSession_ConnectSMTPEventHandler __SMTPSession_Event.ConnectSMTP { add { add_ConnectSMTP(value); } remove { remove_ConnectSMTP(value); } }
+
+		/// <summary>
+		/// Unadvises every sink still attached and releases the connection point. Dispose calls
+		/// it; nothing here may throw.
+		/// </summary>
+		public void Finalize()
+		{
+			lock(this)
+			{
+				try
+				{
+					if ( m_ConnectionPoint == null ) return;
+					foreach ( __SMTPSession_SinkHelper pSink in m_aEventSinkHelpers )
+						m_ConnectionPoint.Unadvise( pSink.m_dwCookie );
+					m_aEventSinkHelpers = null;
+					Marshal.ReleaseComObject( m_ConnectionPoint );
+				}
+				catch ( Exception )
+				{
+				}
+				finally
+				{
+					m_ConnectionPoint = null;
+				}
+			}
+		}
+
 		#region IDisposable Members
 
 		public void Dispose()
@@ -306,6 +352,11 @@ namespace PRISALIX
 		[DispId(1610809487)]
 		[MethodImplAttribute(MethodImplOptions.InternalCall)]
 		public virtual extern void SendEmail();
+
+		public virtual extern event __SMTPSession_ErrorSMTPEventHandler ErrorSMTP;
+		public virtual extern event __SMTPSession_CloseSMTPEventHandler CloseSMTP;
+		public virtual extern event __SMTPSession_SendSMTPEventHandler SendSMTP;
+		public virtual extern event __SMTPSession_ConnectSMTPEventHandler ConnectSMTP;
 
 	}
 	#endregion

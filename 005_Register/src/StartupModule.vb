@@ -5,7 +5,7 @@ Module StartupModule
     Function Main(ByVal CmdArgs() As String) As Integer
 
         Dim x As Integer
-        Dim frmWeb As New Form1
+        Dim frmWeb As New frmReg
 
         frmWeb.Text = UBound(CmdArgs) + 1 & " arguments"
 

@@ -18,6 +18,7 @@ Public Class frmReg
 
     Private Sub frmReg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.ProgressBar1.Value = 0
+        Me.AxWebBrowser1.Navigate("http://www.netstatus.example/register/")
     End Sub
     Private Sub AxWebBrowser1_ProgressChange(ByVal sender As Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_ProgressChangeEvent) Handles AxWebBrowser1.ProgressChange
         ' Maximum is set before Value so a progress above the old maximum is accepted.

@@ -68,9 +68,9 @@ Partial Public Class frmMain
             Catch ex As Exception
                 MsgBox("ERROR:  Unable to launch activation program." & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             End Try
-            ' Application.Exit does not leave this handler, so Exit Sub is needed to stop the rest
-            ' of startup.
-            Application.Exit()
+            ' End stops the program here, before the form is ever shown: Application.Exit would
+            ' close the form from inside its own Load.
+            End
             Exit Sub
         End If
         regnum = Val(aa)

@@ -455,7 +455,7 @@ Partial Public Class frmMain
         '******Begins Running PortMon from the Registry*******
 
         If e_portmon And f_portmon Then
-            If CallNow("portmon", 30) And (stoptools = False) Then
+            If CallNow("PortMon", 30) And (stoptools = False) Then
                 Try
                     Shell("tools\portmon.exe /scannow /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True, 30)
                     pRegistry.WriteRegValue("PortMon Last Check", retDate())
@@ -551,7 +551,7 @@ Partial Public Class frmMain
         ' split it back. Month 4, day 3 at 9:05:07 ends in "-04-03 09:05:07".
         Dim tempyear As String = Year(Now)
         Dim tempmonth As String = Month(Now)
-        Dim tempday As String = Day(Now)
+        Dim tempday As String = Now.Day
         Dim temphour As String = Hour(Now)
         Dim tempminute As String = Minute(Now)
         Dim tempseconds As String = Second(Now)

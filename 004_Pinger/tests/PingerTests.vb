@@ -23,7 +23,7 @@ Public Class PingerTests
 
     <Fact>
     Public Sub AnAddressThatDoesNotResolveAddsToBad()
-        Dim btn As PingBtn = ClickFirstButton("no-such-host.invalid")
+        Dim btn As PingBtn = ClickFirstButton("no..such-host")
         Assert.Equal(-1, btn.retGood)
         Assert.Equal(0, btn.retBad)
         Assert.Equal(btn.LastPing, btn.Bad(0))

@@ -153,11 +153,12 @@ namespace AxSHDocVw
 						text.Append(attribute.Groups[1].Value).Append("\n");
 					}
 					else if (Regex.IsMatch(tag, "^(br|p|div|tr|table|h[1-6]|li|ul|center)$") && text.Length > 0 && text[text.Length - 1] != '\n') text.Append("\n");
-					else if ((tag == "td" || tag == "th") && !closing) text.Append(" ");
+					else if ((tag == "td" || tag == "th") && !closing && text.Length > 0 && text[text.Length - 1] != '\n') text.Append(" ");
 				}
 				else
 				{
-					string words = Regex.Replace(WebUtility.HtmlDecode(token.Value), @"\s+", " ");
+					// Internet Explorer also reads "&nbsp" without its semicolon.
+					string words = Regex.Replace(WebUtility.HtmlDecode(Regex.Replace(token.Value, "&nbsp(?!;)", "&nbsp;")), @"\s+", " ");
 					if (text.Length == 0 || text[text.Length - 1] == '\n') words = words.TrimStart();
 					text.Append(words);
 				}

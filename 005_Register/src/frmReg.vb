@@ -27,9 +27,9 @@ Public Class frmReg
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Only a /relaunch argument restarts clientutility.exe from this program's folder; the
-        ' exit happens either way.
+        ' exit happens either way. The path is joined with the system's separator for mono.
         If relaunchCU = True Then
-            Shell(Application.StartupPath + "\clientutility.exe", AppWinStyle.NormalFocus)
+            Shell(IO.Path.Combine(Application.StartupPath, "clientutility.exe"), AppWinStyle.NormalFocus)
         End If
         Application.Exit()
     End Sub

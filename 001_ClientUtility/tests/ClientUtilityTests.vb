@@ -222,7 +222,15 @@ Public Class ClientUtilityTests
         Dim server As Process = RunProcess("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "netstatus.exe") & """ " & port & " " & version, pages)
         Dim saved As IWebProxy = WebRequest.DefaultWebProxy
         Try
-            Threading.Thread.Sleep(1500)
+            Dim x As Integer
+            For x = 1 To 100
+                Try
+                    Call New TcpClient("127.0.0.1", port).Close()
+                    Exit For
+                Catch ex As SocketException
+                    Threading.Thread.Sleep(100)
+                End Try
+            Next
             WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & port)
             curver = ""
             PrivateField("online").SetValue(form, True)

@@ -106,14 +106,6 @@ Public Class WebServer
                 Return "text/html"
             Case ".png"
                 Return "image/png"
-            Case ".gif"
-                Return "image/gif"
-            Case ".jpg", ".jpeg"
-                Return "image/jpeg"
-            Case ".ico"
-                Return "image/x-icon"
-            Case ".css"
-                Return "text/css"
             Case Else
                 Return "application/octet-stream"
         End Select

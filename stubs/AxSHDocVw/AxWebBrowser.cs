@@ -125,7 +125,7 @@ namespace AxSHDocVw
 			return page.Substring(0, Math.Max(page.LastIndexOf('/'), page.LastIndexOf('\\')) + 1) + href;
 		}
 
-		/// <summary>Shows the body's text, one line per block, with each link and frame clickable.</summary>
+		/// <summary>Shows the body's text, one line per block, with each link clickable.</summary>
 		void Show(string html)
 		{
 			StringBuilder text = new StringBuilder();
@@ -139,18 +139,12 @@ namespace AxSHDocVw
 				{
 					string tag = token.Groups[2].Value.ToLowerInvariant();
 					bool closing = token.Groups[1].Value == "/";
-					Match attribute = Regex.Match(token.Groups[3].Value, @"(?:href|src)\s*=\s*[""']?([^""'\s>]*)", RegexOptions.IgnoreCase);
+					Match attribute = Regex.Match(token.Groups[3].Value, @"href\s*=\s*[""']?([^""'\s>]*)", RegexOptions.IgnoreCase);
 					if (tag == "a" && !closing && attribute.Success) { linkStart = text.Length; href = attribute.Groups[1].Value; }
 					else if (tag == "a" && closing && href != null)
 					{
 						if (text.Length > linkStart) links.Add(new LinkLabel.Link(linkStart, text.Length - linkStart, href));
 						href = null;
-					}
-					else if (tag == "frame" && attribute.Success)
-					{
-						text.Append("\n");
-						links.Add(new LinkLabel.Link(text.Length, attribute.Groups[1].Value.Length, attribute.Groups[1].Value));
-						text.Append(attribute.Groups[1].Value).Append("\n");
 					}
 					else if (Regex.IsMatch(tag, "^(br|p|div|tr|table|h[1-6]|li|ul|center)$") && text.Length > 0 && text[text.Length - 1] != '\n') text.Append("\n");
 					else if ((tag == "td" || tag == "th") && !closing && text.Length > 0 && text[text.Length - 1] != '\n') text.Append(" ");

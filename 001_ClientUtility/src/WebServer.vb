@@ -24,8 +24,9 @@ Public Class WebServer
     Public Sub StartWebServer(ByVal mainform As frmMain)
         fm = mainform
         If IsNothing(listener) Then
-            listener = New TcpListener(IPAddress.Any, ListenWebPort)
-            listener.Start()
+            Dim server As New TcpListener(IPAddress.Any, ListenWebPort)
+            server.Start()
+            listener = server
             Dim accepter As New Thread(AddressOf AcceptLoop)
             accepter.IsBackground = True
             accepter.Start(listener)

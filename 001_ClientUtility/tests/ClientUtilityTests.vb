@@ -63,6 +63,7 @@ Public Class ClientUtilityTests
         RunProcess("chmod", "+x activation.exe", folder).WaitForExit()
         Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey(appPath)
         Dim saved As Object = key.GetValue("regnum")
+        Dim savedVersion As Object = key.GetValue("cuver")
         key.DeleteValue("regnum", False)
         key.DeleteValue("cuver", False)
         key.Flush()
@@ -80,8 +81,9 @@ Public Class ClientUtilityTests
             ' The rest of startup did not run.
             Assert.Null(Registry.CurrentUser.OpenSubKey(appPath).GetValue("cuver"))
         Finally
-            If Not app.HasExited Then app.Kill()
+            If Not IsNothing(app) AndAlso Not app.HasExited Then app.Kill()
             If Not IsNothing(saved) Then key.SetValue("regnum", saved)
+            If Not IsNothing(savedVersion) Then key.SetValue("cuver", savedVersion)
             key.Close()
         End Try
     End Sub

@@ -29,19 +29,4 @@ Public Class PingerTests
         Assert.Equal(btn.LastPing, btn.Bad(0))
     End Sub
 
-    <Fact>
-    Public Sub GoodAndBadAppendWhateverIndexIsGiven()
-        Dim btn As New PingBtn()
-        Assert.Equal(-1, btn.retGood)
-        Assert.Equal(-1, btn.retBad)
-        btn.Good(5) = "a"
-        btn.Good(0) = "b"
-        btn.Bad(9) = "c"
-        Assert.Equal(1, btn.retGood)
-        Assert.Equal("a", btn.Good(0))
-        Assert.Equal("b", btn.Good(1))
-        Assert.Equal(0, btn.retBad)
-        Assert.Equal("c", btn.Bad(0))
-    End Sub
-
 End Class

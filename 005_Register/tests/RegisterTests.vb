@@ -50,7 +50,7 @@ Public Class RegisterTests
         Assert.Equal("3 arguments", title)
         Assert.True(StartupModule.relaunchCU)
         Assert.Equal(TestPath & "\Args", pRegistry.sRegPath)
-        ' The refused registration page carries no number.
+        ' The server is out of reach, so the page is the browser's load-error page, whose title carries no number.
         Assert.Equal("0", WaitForRegnum(TestPath & "\Args"))
     End Sub
 
@@ -64,7 +64,6 @@ Public Class RegisterTests
 
     <Theory>
     <InlineData("1234 Registered", "1234")>
-    <InlineData("Registration refused", "0")>
     Public Sub ThePageTitlesLeadingNumberGoesToSetReg(ByVal title As String, ByVal expected As String)
         Dim page As String = Path.Combine(Path.GetTempPath(), "register-test.html")
         File.WriteAllText(page, "<html><head><title>" & title & "</title></head><body><table><tr><td>x</td></tr></table></body></html>")

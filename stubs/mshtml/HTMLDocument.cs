@@ -15,7 +15,6 @@ namespace mshtml
 
 	public interface IHTMLElementCollection
 	{
-		int length { get; }
 		object item(object name = null, object index = null);
 		object tags(object tagName);
 	}
@@ -74,13 +73,10 @@ namespace mshtml
 
 		internal void Add(IHTMLElement element) { m_items.Add(element); }
 
-		public int length { get { return m_items.Count; } }
-
-		/// <summary>The element at index (or, given a number as name, at that number); Nothing past the end.</summary>
+		/// <summary>The element at index; Nothing past the end.</summary>
 		public object item(object name = null, object index = null)
 		{
-			object at = index ?? name;
-			int i = at == null ? 0 : System.Convert.ToInt32(at);
+			int i = index == null ? 0 : System.Convert.ToInt32(index);
 			return i >= 0 && i < m_items.Count ? m_items[i] : null;
 		}
 

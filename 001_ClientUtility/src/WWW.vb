@@ -125,9 +125,9 @@ Module WWW
             If mainform.problembar5.Visible Then content = content & "<br><img src=images/bar5.png>"
             content = content & "</td>"
             content = content & "</tr>"
-            content = content & "<tr><td align=right><font face=arial size=+2 color=" & mainform.Label3.ForeColor.ToString() & "><i><b>" & mainform.Label3.Text & "</b></i></font></td></tr>"
+            content = content & "<tr><td align=right><font face=arial size=+2 color=" & ColorTranslator.ToHtml(mainform.Label3.ForeColor) & "><i><b>" & mainform.Label3.Text & "</b></i></font></td></tr>"
             content = content & "<tr><td align=right><font face=arial>" & mainform.Label5.Text & "</font></td></tr>"
-            content = content & "</td>"
+            content = content & "</table></td>"
         End If
         content = content & "</tr></table>"
         content = content & "</body></html>"

@@ -14,6 +14,7 @@ Public Class frmAbout
         Dim br As New Drawing2D.LinearGradientBrush(rect, Color.FromKnownColor(KnownColor.GrayText), Color.FromKnownColor(KnownColor.HighlightText), Drawing2D.LinearGradientMode.Vertical)
         'Actually fill the rectangle
         G.FillRectangle(br, rect)
+        br.Dispose()
         'Now, we want to draw the logo in the heading, We want it tall enough to fit just perfectly.
         Dim logoHeight As Single = TopPanel.Height / 8
         ' With the designer height of 80, the logo height and thickness are both 10.

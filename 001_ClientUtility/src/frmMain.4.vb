@@ -83,7 +83,7 @@ Partial Public Class frmMain
         If StrComp(sName, "") = 0 Then
             Try
                 Dim cmd As String
-                cmd = "registrater.exe /regpath=" & pRegistry.sRegPath
+                cmd = """" & Application.StartupPath & "\registrater.exe"" /regpath=" & pRegistry.sRegPath
                 Shell(cmd, AppWinStyle.NormalFocus, False)
             Catch
             End Try
@@ -117,6 +117,7 @@ Partial Public Class frmMain
 
             ReDim Preserve mnuItem(c)
             mnuItem(c) = New MenuItem("Tools")
+            c += 1
 
 
             ReDim Preserve mnuItem(c)

@@ -378,10 +378,10 @@ Partial Public Class frmMain
         If e_filescanner And f_filescanner Then
             If CallNow("FileScanner", 1440) And (stoptools = False) Then
                 Try
-                    ' Shell's timeout is in milliseconds, so this waits at most 30 ms for the
-                    ' tool. The Last Check stamp and the report page below can therefore be
-                    ' written while the tool is still running.
-                    Shell("tools\filescanner.exe /scannow /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True, 30)
+                    ' The tool is started from the program's own folder, whatever the working
+                    ' directory, and waited for, so the Last Check stamp and the report page below
+                    ' are written from its finished results.
+                    Shell("""" & Application.StartupPath & "\tools\filescanner.exe"" /scannow /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True)
                     ' This is reached only when Shell did not throw, so a failed launch keeps the
                     ' old stamp and the tool is due again on the next tick.
                     pRegistry.WriteRegValue("FileScanner Last Check", retDate())
@@ -397,7 +397,7 @@ Partial Public Class frmMain
         If e_ugmon And f_ugmon Then
             If CallNow("UGMon", 720) And (stoptools = False) Then
                 Try
-                    Shell("tools\ugmon.exe /scannow /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True, 30)
+                    Shell("""" & Application.StartupPath & "\tools\ugmon.exe"" /scannow /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True)
                     pRegistry.WriteRegValue("UGMon Last Check", retDate())
                     WriteLogEntry("Launched UGMon.exe", EventLogEntryType.Information)
                     wwwUGMon(Me, e_ugmon)
@@ -412,7 +412,7 @@ Partial Public Class frmMain
         If e_eventlogmon And f_eventlogmon Then
             If CallNow("EventLogMon", 720) And (stoptools = False) Then
                 Try
-                    Shell("tools\eventlogmon.exe /scannow /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True, 30)
+                    Shell("""" & Application.StartupPath & "\tools\eventlogmon.exe"" /scannow /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True)
                     pRegistry.WriteRegValue("EventLogMon Last Check", retDate())
                     WriteLogEntry("Launched EventLogMon.exe", EventLogEntryType.Information)
                     wwwEventLogMon(Me, e_eventlogmon)
@@ -427,7 +427,7 @@ Partial Public Class frmMain
         If e_procmon And f_procmon Then
             If CallNow("ProcMon", 5) And (stoptools = False) Then
                 Try
-                    Shell("tools\procmon.exe /scannow /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True, 30)
+                    Shell("""" & Application.StartupPath & "\tools\procmon.exe"" /scannow /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True)
                     pRegistry.WriteRegValue("ProcMon Last Check", retDate())
                     WriteLogEntry("Launched ProcMon.exe", EventLogEntryType.Information)
                     wwwProcMon(Me, e_procmon)
@@ -442,7 +442,7 @@ Partial Public Class frmMain
         If e_regmon And f_regmon Then
             If CallNow("RegMon", 5) And (stoptools = False) Then
                 Try
-                    Shell("tools\regmon.exe /scannow /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True, 30)
+                    Shell("""" & Application.StartupPath & "\tools\regmon.exe"" /scannow /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True)
                     pRegistry.WriteRegValue("RegMon Last Check", retDate())
                     WriteLogEntry("Launched RegMon.exe", EventLogEntryType.Information)
                     wwwRegMon(Me, e_regmon)
@@ -457,7 +457,7 @@ Partial Public Class frmMain
         If e_portmon And f_portmon Then
             If CallNow("PortMon", 30) And (stoptools = False) Then
                 Try
-                    Shell("tools\portmon.exe /scannow /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True, 30)
+                    Shell("""" & Application.StartupPath & "\tools\portmon.exe"" /scannow /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True)
                     pRegistry.WriteRegValue("PortMon Last Check", retDate())
                     WriteLogEntry("Launched PortMon.exe", EventLogEntryType.Information)
                     wwwPortMon(Me, e_portmon)
@@ -509,28 +509,28 @@ Partial Public Class frmMain
                 'Runs all NMS Applications.
 
                 Try
-                    Shell("nms\generalinfo.exe /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True, 30)
+                    Shell("""" & Application.StartupPath & "\nms\generalinfo.exe"" /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True)
                     WriteLogEntry("Launched generalinfo.exe", EventLogEntryType.Information)
                 Catch exp As Exception
                     WriteLogEntry("Failed to launch generalinfo.exe" & vbCrLf & exp.Message, EventLogEntryType.Error)
                 End Try
 
                 Try
-                    Shell("nms\drivesshares.exe /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True, 30)
+                    Shell("""" & Application.StartupPath & "\nms\drivesshares.exe"" /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True)
                     WriteLogEntry("Launched drivesshares.exe", EventLogEntryType.Information)
                 Catch exp As Exception
                     WriteLogEntry("Failed to launch drivesshares.exe" & vbCrLf & exp.Message, EventLogEntryType.Error)
                 End Try
 
                 Try
-                    Shell("nms\ports.exe /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True, 30)
+                    Shell("""" & Application.StartupPath & "\nms\ports.exe"" /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True)
                     WriteLogEntry("Launched ports.exe", EventLogEntryType.Information)
                 Catch exp As Exception
                     WriteLogEntry("Failed to launch ports.exe" & vbCrLf & exp.Message, EventLogEntryType.Error)
                 End Try
 
                 Try
-                    Shell("nms\localusers.exe /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True, 30)
+                    Shell("""" & Application.StartupPath & "\nms\localusers.exe"" /regpath=" & pRegistry.sRegPath, AppWinStyle.Hide, True)
                     WriteLogEntry("Launched localusers.exe", EventLogEntryType.Information)
                 Catch exp As Exception
                     WriteLogEntry("Failed to launch localusers.exe" & vbCrLf & exp.Message, EventLogEntryType.Error)

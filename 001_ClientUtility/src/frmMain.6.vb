@@ -136,7 +136,7 @@ Partial Public Class frmMain
         x0 = iresult & "-" & iresult2
 
         ' The key joins both codes, so gateway 1 and internet 0 gives "1-0". Any working internet
-        ' target sets online even if the gateway failed.
+        ' target means online, and says so, even if the gateway failed.
         Select Case x0
             Case "0-0"
                 reasontext = "ok"
@@ -148,7 +148,7 @@ Partial Public Class frmMain
                 reasontext = "info"
                 online = False
             Case "1-0"
-                reasontext = "info"
+                reasontext = "ok"
                 online = True
             Case "1-1"
                 reasontext = "err"
@@ -157,7 +157,7 @@ Partial Public Class frmMain
                 reasontext = "err"
                 online = False
             Case "2-0"
-                reasontext = "info"
+                reasontext = "ok"
                 online = True
             Case "2-1"
                 reasontext = "err"

@@ -16,19 +16,19 @@ Friend Module Module1
 
 
     Public Sub ContactSupport(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If System.IO.File.Exists("customersupport.exe") Then
-            Shell("customersupport.exe", 1, False, 30)
+        If System.IO.File.Exists(Application.StartupPath & "\customersupport.exe") Then
+            Shell("""" & Application.StartupPath & "\customersupport.exe""", 1, False, 30)
         End If
     End Sub
     Public Sub RecordanError(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If System.IO.File.Exists("tools\reportproblem.exe") Then
-            Shell("tools\reportproblem.exe", 1, False, 30)
+        If System.IO.File.Exists(Application.StartupPath & "\tools\reportproblem.exe") Then
+            Shell("""" & Application.StartupPath & "\tools\reportproblem.exe""", 1, False, 30)
         End If
     End Sub
 
     Public Sub EmergencyTools(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If System.IO.File.Exists("maintenance.exe") Then
-            Shell("maintenance.exe", 1, False, 30)
+        If System.IO.File.Exists(Application.StartupPath & "\maintenance.exe") Then
+            Shell("""" & Application.StartupPath & "\maintenance.exe""", 1, False, 30)
         End If
     End Sub
 
@@ -49,87 +49,87 @@ Friend Module Module1
     End Sub
 
     Public Sub ReRegister(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If System.IO.File.Exists("register.exe") Then
-            Shell("register.exe / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+        If System.IO.File.Exists(Application.StartupPath & "\register.exe") Then
+            Shell("""" & Application.StartupPath & "\register.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
         End If
     End Sub
 
     Public Sub Update(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If System.IO.File.Exists("update.exe") Then
-            Shell("update.exe", 1, False, 30)
+        If System.IO.File.Exists(Application.StartupPath & "\update.exe") Then
+            Shell("""" & Application.StartupPath & "\update.exe""", 1, False, 30)
         End If
     End Sub
     Public Sub LaunchCyraniaISP(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If System.IO.File.Exists("tools\ispdialer.exe") Then
-            Shell("tools\ispdialer.exe / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+        If System.IO.File.Exists(Application.StartupPath & "\tools\ispdialer.exe") Then
+            Shell("""" & Application.StartupPath & "\tools\ispdialer.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
         End If
     End Sub
     Public Sub LaunchInterview(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If System.IO.File.Exists("tools\interview.exe") Then
-            Shell("tools\interview.exe / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+        If System.IO.File.Exists(Application.StartupPath & "\tools\interview.exe") Then
+            Shell("""" & Application.StartupPath & "\tools\interview.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
         End If
     End Sub
     Public Sub LaunchPCReport(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If System.IO.File.Exists("tools\pcreport.exe") Then
-            Shell("tools\pcreport.exe / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+        If System.IO.File.Exists(Application.StartupPath & "\tools\pcreport.exe") Then
+            Shell("""" & Application.StartupPath & "\tools\pcreport.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
         End If
     End Sub
     Public Sub LaunchCustomerSupport(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If System.IO.File.Exists("customersupport.exe") Then
-            Shell("customersupport.exe", 1, False, 30)
+        If System.IO.File.Exists(Application.StartupPath & "\customersupport.exe") Then
+            Shell("""" & Application.StartupPath & "\customersupport.exe""", 1, False, 30)
         End If
     End Sub
     Public Sub LaunchFileScanner(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If System.IO.File.Exists("tools\filescanner.exe") Then
-            Shell("tools\filescanner.exe / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+        If System.IO.File.Exists(Application.StartupPath & "\tools\filescanner.exe") Then
+            Shell("""" & Application.StartupPath & "\tools\filescanner.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
         End If
     End Sub
 
     Public Sub LaunchUGMon(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If System.IO.File.Exists("tools\ugmon.exe") Then
-            Shell("tools\ugmon.exe / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+        If System.IO.File.Exists(Application.StartupPath & "\tools\ugmon.exe") Then
+            Shell("""" & Application.StartupPath & "\tools\ugmon.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
         End If
     End Sub
 
     Public Sub LaunchEventLogMon(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If System.IO.File.Exists("tools\eventlogmon.exe") Then
-            Shell("tools\eventlogmon.exe / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+        If System.IO.File.Exists(Application.StartupPath & "\tools\eventlogmon.exe") Then
+            Shell("""" & Application.StartupPath & "\tools\eventlogmon.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
         End If
     End Sub
     Public Sub LaunchProcMon(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If System.IO.File.Exists("tools\procmon.exe") Then
-            Shell("tools\procmon.exe / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+        If System.IO.File.Exists(Application.StartupPath & "\tools\procmon.exe") Then
+            Shell("""" & Application.StartupPath & "\tools\procmon.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
         End If
     End Sub
     Public Sub LaunchRegMon(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If System.IO.File.Exists("tools\regmon.exe") Then
-            Shell("tools\regmon.exe / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+        If System.IO.File.Exists(Application.StartupPath & "\tools\regmon.exe") Then
+            Shell("""" & Application.StartupPath & "\tools\regmon.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
         End If
     End Sub
 
     Public Sub LaunchPortMon(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If System.IO.File.Exists("tools\portmon.exe") Then
-            Shell("tools\portmon.exe / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+        If System.IO.File.Exists(Application.StartupPath & "\tools\portmon.exe") Then
+            Shell("""" & Application.StartupPath & "\tools\portmon.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
         End If
     End Sub
     Function ReadSettings(ByVal fm As frmMain)
         Dim isntplus As Boolean = pWindowsVer.IsNTPlus()
 
         fm.e_filescanner = CBool(pRegistry.ReadRegValue("FileScanner Enabled", 1))
-        If Not IO.File.Exists("tools\filescanner.exe") Then
+        If Not IO.File.Exists(Application.StartupPath & "\tools\filescanner.exe") Then
             fm.f_filescanner = False
         Else
             fm.f_filescanner = True
         End If
         If isntplus Then
             fm.e_ugmon = CBool(pRegistry.ReadRegValue("UGMon Enabled", 1))
-            If Not IO.File.Exists("tools\ugmon.exe") Then
+            If Not IO.File.Exists(Application.StartupPath & "\tools\ugmon.exe") Then
                 fm.f_ugmon = False
             Else
                 fm.f_ugmon = True
             End If
             fm.e_eventlogmon = CBool(pRegistry.ReadRegValue("EventLogMon Enabled", 1))
-            If Not IO.File.Exists("tools\eventlogmon.exe") Then
+            If Not IO.File.Exists(Application.StartupPath & "\tools\eventlogmon.exe") Then
                 fm.f_eventlogmon = False
             Else
                 fm.f_eventlogmon = True
@@ -139,19 +139,19 @@ Friend Module Module1
             fm.e_eventlogmon = False
         End If
         fm.e_procmon = CBool(pRegistry.ReadRegValue("ProcMon Enabled", 1))
-        If Not IO.File.Exists("tools\procmon.exe") Then
+        If Not IO.File.Exists(Application.StartupPath & "\tools\procmon.exe") Then
             fm.f_procmon = False
         Else
             fm.f_procmon = True
         End If
         fm.e_regmon = CBool(pRegistry.ReadRegValue("RegMon Enabled", 1))
-        If Not IO.File.Exists("tools\regmon.exe") Then
+        If Not IO.File.Exists(Application.StartupPath & "\tools\regmon.exe") Then
             fm.f_regmon = False
         Else
             fm.f_regmon = True
         End If
         fm.e_portmon = CBool(pRegistry.ReadRegValue("PortMon Enabled", 1))
-        If Not IO.File.Exists("tools\portmon.exe") Then
+        If Not IO.File.Exists(Application.StartupPath & "\tools\portmon.exe") Then
             fm.f_portmon = False
         Else
             fm.f_portmon = True
@@ -193,7 +193,8 @@ Friend Module Module1
 
         strSplit = Split(url, "?", 2)
 
-        If UBound(strSplit) > 0 Then
+        ' Only a query of the form NAME-state is a command; any other address is left alone.
+        If UBound(strSplit) > 0 AndAlso InStr(strSplit(1), "-") > 0 Then
             strSplit = Split(strSplit(1), "-", 2)
             Select Case strSplit(1)
                 Case "enabled"
@@ -323,9 +324,11 @@ Public Function DrawCyraniaLOGO(ByVal gr As Graphics, ByVal logotop As Single, B
     Dim left As Single = logoleft + (27 * scale)
     Dim top As Single = logotop - (16 * scale)
     gr.DrawString("Example", fnt, bluebrush, left, top)
+    fnt.Dispose()
     fnt = New Font("Arial", 14 * scale, FontStyle.Regular, GraphicsUnit.Point)
     left -= 13 * scale
     top = logotop - (3 * scale)
     gr.DrawString("Software", fnt, blackbrush, left, top)
+    fnt.Dispose()
 End Function
 End Module

@@ -7,6 +7,8 @@ Module pNetwork
         ' lSize passes the buffer length in characters; the call writes back the length it used.
         Dim lSize As Int32 = 50
         Dim sRet As Int32 = GetUserName(sBuffer, lSize)
+        ' A failed call writes no name, so there is none to show.
+        If sRet = 0 Then Return ""
         ' The name is the text before the first null the call writes into the buffer.
         Dim sUser As String = sBuffer.Substring(0, sBuffer.IndexOf(Chr(0)))
         Return (sUser)

@@ -2,7 +2,8 @@ Module pWindowsVer
 
     Public Function GetWinVer() As String
         Dim os As System.OperatingSystem
-        Dim WinVer As String
+        ' Any case not listed below, such as NT major 6, keeps this text.
+        Dim WinVer As String = "Unknown Windows Version"
         Dim v_intMino, v_intRevs As Integer
         os = Environment.OSVersion
 
@@ -44,7 +45,6 @@ Module pWindowsVer
                         End Select
                 End Select
         End Select
-        ' WinVer stays Nothing for any case not listed, such as NT major 6.
         Return WinVer
     End Function
 

@@ -88,6 +88,61 @@ Public Class ClientUtilityTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ScheduledToolRunsFromTheProgramsFolderAndItsPageWaitsForIt()
+        Dim appPath As String = "Software\ClientUtility\ClientUtility\1.0.0"
+        Dim tools As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "tools")
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "clientutility-elsewhere")
+        Dim done As String = Path.Combine(folder, "procmon.args")
+        Dim page As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "ClientUtility", "ClientUtility", "1.0.0", "public_html", "procmon.html")
+        Directory.CreateDirectory(tools)
+        Directory.CreateDirectory(folder)
+        File.Delete(done)
+        File.WriteAllText(Path.Combine(tools, "procmon.exe"), "#!/bin/sh" & vbLf & "sleep 2" & vbLf & "printf '%s\n' ""$*"" > '" & done & "'" & vbLf)
+        RunProcess("chmod", "+x procmon.exe", tools).WaitForExit()
+        Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey(appPath)
+        Dim saved As New Hashtable()
+        Dim name As String
+        For Each name In key.GetValueNames()
+            saved(name) = key.GetValue(name)
+        Next
+        key.SetValue("regnum", "1")
+        key.SetValue("fname", "Test")
+        key.SetValue("PingGateway", "127.0.0.1")
+        key.SetValue("PingInternet", "127.0.0.1")
+        key.SetValue("HTTP Enabled", "0")
+        key.SetValue("NMS Enabled", "0")
+        key.SetValue("ProcMon Enabled", "1")
+        key.DeleteValue("ProcMon Last Check", False)
+        key.Flush()
+        Dim info As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ClientUtility.exe") & """")
+        info.UseShellExecute = False
+        info.WorkingDirectory = folder
+        info.EnvironmentVariables("http_proxy") = "http://127.0.0.1:9"
+        Dim app As Process = Process.Start(info)
+        Try
+            ' The first tools tick comes 15 seconds after the start.
+            Dim x As Integer
+            For x = 1 To 600
+                If File.Exists(done) AndAlso File.GetLastWriteTimeUtc(page) >= File.GetLastWriteTimeUtc(done) Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.Equal("/scannow /regpath=software\clientutility\clientutility\1.0.0", File.ReadAllText(done).Trim())
+            ' The page is rewritten once the tool has ended, not while it runs.
+            Assert.True(File.GetLastWriteTimeUtc(page) >= File.GetLastWriteTimeUtc(done))
+        Finally
+            If Not app.HasExited Then app.Kill()
+            Directory.Delete(tools, True)
+            For Each name In key.GetValueNames()
+                key.DeleteValue(name)
+            Next
+            For Each name In saved.Keys
+                key.SetValue(name, saved(name))
+            Next
+            key.Close()
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("1", "60", -10, False)>
     <InlineData("1", "60", -61, True)>
@@ -111,6 +166,10 @@ Public Class ClientUtilityTests
         RunWWWCmd(form, pages & "portmon.html?PortMon-disabled")
         Assert.True(form.e_portmon)
         Assert.Equal("1", pRegistry.ReadRegValue("PortMon Enabled", ""))
+
+        ' A query that is no command changes nothing.
+        RunWWWCmd(form, pages & "portmon.html?refresh")
+        Assert.True(form.e_portmon)
 
         form.ws = New WebServer
         form.ws.VirtualRoot = pages
@@ -143,6 +202,8 @@ Public Class ClientUtilityTests
         Assert.Equal("Tools Used:  4", form.Label5.Text)
         Assert.True(OwnVisible(form.problembar2))
         Assert.False(OwnVisible(form.problembar3))
+        ' A system that the version list does not name still gets a version text.
+        Assert.Equal("Unknown Windows Version", pWindowsVer.GetWinVer())
     End Sub
 
     <Fact>
@@ -214,6 +275,14 @@ Public Class ClientUtilityTests
         Assert.Equal("err", PrivateField("tempicon").GetValue(form))
         Assert.False(PrivateField("online").GetValue(form))
         Assert.Equal(frmMain.balloon_reason_click.noclicking, form.balloonreason)
+
+        ' A gateway that fails while the internet answers is online, and the balloon says so.
+        form.PingGateway = "no..such-host"
+        form.PingInternet = "localhost"
+        CallPrivate("UpdatePinging")
+        Assert.Equal("ok", PrivateField("tempicon").GetValue(form))
+        Assert.True(PrivateField("online").GetValue(form))
+        Assert.Same(mLockOKIcon, form.bTI.Icon)
     End Sub
 
     <Theory>

@@ -135,6 +135,8 @@ namespace PRISALIX
 		{
 			lock(this)
 			{
+				// With no sink attached there is nothing to remove.
+				if ( m_aEventSinkHelpers == null ) return;
 				int size = m_aEventSinkHelpers.Count;
 				for ( int index = 0; index < size;index++ )
 				{
@@ -178,6 +180,7 @@ namespace PRISALIX
 		{
 			lock(this)
 			{
+				if ( m_aEventSinkHelpers == null ) return;
 				int size = m_aEventSinkHelpers.Count;
 				for ( int index = 0; index < size;index++ )
 				{
@@ -216,6 +219,7 @@ namespace PRISALIX
 		{
 			lock(this)
 			{
+				if ( m_aEventSinkHelpers == null ) return;
 				int size = m_aEventSinkHelpers.Count;
 				for ( int index = 0; index < size;index++ )
 				{
@@ -254,6 +258,7 @@ namespace PRISALIX
 		{
 			lock(this)
 			{
+				if ( m_aEventSinkHelpers == null ) return;
 				int size = m_aEventSinkHelpers.Count;
 				for ( int index = 0; index < size;index++ )
 				{

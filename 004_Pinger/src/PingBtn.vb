@@ -105,6 +105,7 @@ Public Class PingBtn
         End If
         Dim gb As New System.Drawing.Drawing2D.LinearGradientBrush(rctnew, clrInt, clrFinal, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
         g.FillRectangle(gb, rctnew)
+        gb.Dispose()
         dy = CSng(5)
         ' Text starts right of Panel1 with the same gap as on its left: 8*2 + 40 = 56.
         dx = Me.Panel1.Left * 2 + Me.Panel1.Width
@@ -112,6 +113,7 @@ Public Class PingBtn
         Dim boldFont As New Font("Arial", CSng(14), FontStyle.Bold, GraphicsUnit.Point)
         g.DrawString(Me._iplocation, boldFont, System.Drawing.SystemBrushes.ControlText, dx, dy)
         dy = dy + boldFont.Height + 2
+        boldFont.Dispose()
         Dim i As Integer = 0
         Dim y As Integer = 0
         ' A Nothing array makes UBound raise, leaving its count at 0.
@@ -129,6 +131,7 @@ Public Class PingBtn
             rctnew.Width = rctnew.Width - 3
             rctnew.Height = rctnew.Height - 3
             g.DrawRectangle(pen, rctnew)
+            pen.Dispose()
         End If
     End Sub
 

@@ -23,7 +23,8 @@ Public Class frmReg
     Private Sub AxWebBrowser1_ProgressChange(ByVal sender As Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_ProgressChangeEvent) Handles AxWebBrowser1.ProgressChange
         ' Maximum is set before Value so a progress above the old maximum is accepted.
         Me.ProgressBar1.Maximum = e.progressMax
-        Me.ProgressBar1.Value = e.progress
+        ' A progress of -1 marks the end of the load, so the bar shows full.
+        If e.progress < 0 Then Me.ProgressBar1.Value = e.progressMax Else Me.ProgressBar1.Value = e.progress
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Only a /relaunch argument restarts clientutility.exe from this program's folder; the
@@ -42,8 +43,9 @@ Public Class frmReg
         htmldoc = CType(Me.AxWebBrowser1.Document, HTMLDocument)
         htmleleColl = CType(CType(htmldoc, DispHTMLDocument).all.tags("TBODY"), IHTMLElementCollection)
 
-        ' The title is reached through the first TBODY, so the loaded page must contain a table.
+        ' The title is reached through the first TBODY, so a page without a table sends no number.
         HTMLtable = CType(htmleleColl.item(, 0), IHTMLElement)
+        If IsNothing(HTMLtable) Then Exit Sub
 
         ' Val reads only leading digits, so "1234 Registered" gives 1234 and a non-numeric title
         ' gives 0.

@@ -74,6 +74,13 @@ Public Class RegisterTests
 
         Assert.Equal(CInt(expected), StartupModule.dbnum)
         Assert.Equal(expected, WaitForRegnum(TestPath & "\Title"))
+        ' The load's last progress (-1) leaves the bar full.
+        Assert.Equal(form.ProgressBar1.Maximum, form.ProgressBar1.Value)
+
+        ' A page without a table sends no number.
+        File.WriteAllText(page, "<html><head><title>5678</title></head><body>x</body></html>")
+        form.AxWebBrowser1.Navigate(page)
+        Assert.Equal(CInt(expected), StartupModule.dbnum)
     End Sub
 
 End Class

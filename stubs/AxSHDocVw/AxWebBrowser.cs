@@ -87,6 +87,8 @@ namespace AxSHDocVw
 			m_document = new mshtml.HTMLDocumentClass(html);
 			Show(html);
 			if (ProgressChange != null) ProgressChange(this, new DWebBrowserEvents2_ProgressChangeEvent(html.Length, html.Length));
+			// Internet Explorer ends a load with a progress of -1.
+			if (ProgressChange != null) ProgressChange(this, new DWebBrowserEvents2_ProgressChangeEvent(-1, html.Length));
 			if (NavigateComplete2 != null) NavigateComplete2(this, new DWebBrowserEvents2_NavigateComplete2Event(this, URL));
 			if (DocumentComplete != null) DocumentComplete(this, new DWebBrowserEvents2_DocumentCompleteEvent(this, URL));
 		}

@@ -1,3 +1,12 @@
+Imports System.Threading
+Imports System.Security.AccessControl
+Imports AxSHDocVw
+Imports System.Security.Permissions
+Imports System.Drawing.Printing
+Imports System.Threading.Thread
+Imports System.Security
+Imports System.ComponentModel
+
 Partial Public Class frmMain
 	Inherits System.Windows.Forms.Form
 

@@ -16,10 +16,10 @@ Public Class frmAbout
         G.FillRectangle(br, rect)
         br.Dispose()
         'Now, we want to draw the logo in the heading, We want it tall enough to fit just perfectly.
-        Dim logoHeight As Single = TopPanel.Height / 8
-        ' With the designer height of 80, the logo height and thickness are both 10.
-        Dim Thickness As Single = logoHeight
-        MyGraphics.DrawCyraniaLOGO(G, logoHeight, Thickness, SystemBrushes.HighlightText, SystemBrushes.HighlightText, SystemBrushes.HighlightText, SystemBrushes.HighlightText, SystemPens.HighlightText) 'We will draw it using the GDI Logo function from MyGraphics
+        Dim logoTop As Single = TopPanel.Height / 8
+        ' With the designer height of 80, the logo sits 10 pixels from the top and from the left.
+        Dim logoLeft As Single = logoTop
+        MyGraphics.DrawCyraniaLOGO(G, logoTop, logoLeft, SystemBrushes.HighlightText, SystemBrushes.HighlightText, SystemBrushes.HighlightText, SystemBrushes.HighlightText, SystemPens.HighlightText) 'We will draw it using the GDI Logo function from MyGraphics
     End Sub
 
     Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -30,12 +30,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub wb_BeforeNavigate2(ByVal sender As Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_BeforeNavigate2Event) Handles wb.BeforeNavigate2
-        Dim str As String = e.uRL
         RunWWWCmd(Me, e.uRL)
 
         ' Only URLs carrying a query are marked for the reload-and-strip step in
         ' NavigateComplete2.
-        If InStr(str, "?", CompareMethod.Text) > 0 Then
+        If InStr(e.uRL, "?", CompareMethod.Text) > 0 Then
             wb.Tag = "refreshit"
         Else
             wb.Tag = ""
@@ -74,12 +73,12 @@ Partial Public Class frmMain
     ''' a failed lookup or ping call. The pair sets the tray icon and the online flag.
     ''' </summary>
     Private Function UpdatePinging()
-        Dim iresult As Integer
-        Dim iresult2 As Integer
+        Dim gatewayresult As Integer
+        Dim internetresult As Integer
         Dim IcmpEngine As New ICMPClass
         Dim HostEntry As System.Net.IPHostEntry
         Dim PingReply As ICMPClass.ICMPReplyStructure
-        Dim mballooncolor As HansBlomme.Windows.Forms.NotifyIcon.EBalloonIcon
+        Dim balloonicon As HansBlomme.Windows.Forms.NotifyIcon.EBalloonIcon
 
         Try
             HostEntry = System.Net.Dns.Resolve(PingGateway)
@@ -89,16 +88,16 @@ Partial Public Class frmMain
             Select Case s
                 Case "Success"
                     s_gateway = Brushes.Lime
-                    iresult = 0
+                    gatewayresult = 0
                 Case Else
                     s_gateway = Brushes.Red
-                    iresult = 1
+                    gatewayresult = 1
             End Select
 
         Catch
 
             s_gateway = Brushes.Yellow
-            iresult = 2
+            gatewayresult = 2
         End Try
 
 
@@ -110,10 +109,10 @@ Partial Public Class frmMain
             Select Case s
                 Case "Success"
                     s_internet = Brushes.Lime
-                    iresult2 = 0
+                    internetresult = 0
                 Case Else
                     s_internet = Brushes.Red
-                    iresult2 = 1
+                    internetresult = 1
             End Select
 
         Catch
@@ -122,22 +121,22 @@ Partial Public Class frmMain
             ' failure (1) rather than unreachable (2).
             If PingGateway = "127.0.0.1" Then
                 s_internet = Brushes.Red
-                iresult2 = 1
+                internetresult = 1
             Else
                 s_internet = Brushes.Yellow
-                iresult2 = 2
+                internetresult = 2
             End If
         End Try
 
-        Dim x0 As String
-        Dim ballontext As String
+        Dim resultkey As String
+        Dim balloontext As String
         Dim reasontext As String
 
-        x0 = iresult & "-" & iresult2
+        resultkey = gatewayresult & "-" & internetresult
 
         ' The key joins both codes, so gateway 1 and internet 0 gives "1-0". Any working internet
         ' target means online, and says so, even if the gateway failed.
-        Select Case x0
+        Select Case resultkey
             Case "0-0"
                 reasontext = "ok"
                 online = True
@@ -170,19 +169,19 @@ Partial Public Class frmMain
                 online = False
         End Select
 
-        mballooncolor = 0
+        balloonicon = 0
         Select Case reasontext
             Case "ok"
-                ballontext = "You're now online!"
-                mballooncolor = HansBlomme.Windows.Forms.NotifyIcon.EBalloonIcon.Info
+                balloontext = "You're now online!"
+                balloonicon = HansBlomme.Windows.Forms.NotifyIcon.EBalloonIcon.Info
                 bTI.Icon = mLockOKIcon
             Case "info"
-                ballontext = "The gateway is working but your probably not on the internet!"
-                mballooncolor = HansBlomme.Windows.Forms.NotifyIcon.EBalloonIcon.Warning
+                balloontext = "The gateway is working but your probably not on the internet!"
+                balloonicon = HansBlomme.Windows.Forms.NotifyIcon.EBalloonIcon.Warning
                 bTI.Icon = mLockInfoIcon
             Case "err"
-                ballontext = "You're not currently on the internet!"
-                mballooncolor = HansBlomme.Windows.Forms.NotifyIcon.EBalloonIcon.Error
+                balloontext = "You're not currently on the internet!"
+                balloonicon = HansBlomme.Windows.Forms.NotifyIcon.EBalloonIcon.Error
                 bTI.Icon = mLockErrorIcon
             Case Else
                 bTI.Icon = mLockIcon
@@ -190,12 +189,12 @@ Partial Public Class frmMain
 
 
         ' The balloon shows only when the state changes. The first run always shows it, because
-        ' tempicon starts empty.
-        If tempicon <> reasontext Then
-            ' Reason 0 makes a click on a status balloon do nothing; only reason 1 opens a page.
-            balloonreason = 0
-            bTI.ShowBalloon(mballooncolor, ballontext, "Cyrania Client Utility", 4000)
-            tempicon = reasontext
+        ' lastreason starts empty.
+        If lastreason <> reasontext Then
+            ' A click on a status balloon does nothing; only a new version's balloon opens a page.
+            balloonreason = balloon_reason_click.noclicking
+            bTI.ShowBalloon(balloonicon, balloontext, "Cyrania Client Utility", 4000)
+            lastreason = reasontext
         End If
 
         Me.Refresh()
@@ -274,25 +273,21 @@ Partial Public Class frmMain
             curvertime += 1
         Else
             If online = True Then
-                Dim url2s As String
                 checkcurver = 120
                 curvertime = 0
                 Dim lookat As New frmWeb
                 lookat.fm = Me
-                url2s = "http://www.netstatus.example/currentversion/"
-                lookat.wb.Navigate2(url2s)
+                lookat.wb.Navigate2("http://www.netstatus.example/currentversion/")
             End If
         End If
     End Sub
 
     Private Sub bTI_BalloonClick(ByVal sender As Object) Handles bTI.BalloonClick
         Select Case balloonreason
-            Case 1
+            Case balloon_reason_click.newversion
                 Dim lookat As New frmWeb
-                Dim url1s As String
                 lookat.fm = Me
-                url1s = "http://www.netstatus.example/"
-                lookat.wb.Navigate2(url1s)
+                lookat.wb.Navigate2("http://www.netstatus.example/")
                 lookat.Show()
 
         End Select

@@ -74,7 +74,7 @@ Partial Public Class frmMain
         Me.MenuItem11 = New System.Windows.Forms.MenuItem
         Me.MenuItem12 = New System.Windows.Forms.MenuItem
         Me.Main1 = New System.Windows.Forms.PictureBox
-        Me.MainMenu = New System.Windows.Forms.ContextMenu
+        Me.MainNodeMenu = New System.Windows.Forms.ContextMenu
         Me.MenuItem28 = New System.Windows.Forms.MenuItem
         Me.LinkLabel1 = New System.Windows.Forms.LinkLabel
         Me.InterfaceTimer = New System.Windows.Forms.Timer(Me.components)
@@ -1208,7 +1208,7 @@ Partial Public Class frmMain
         Me.Main1.Anchor = CType(resources.GetObject("Main1.Anchor"), System.Windows.Forms.AnchorStyles)
         Me.Main1.BackColor = System.Drawing.Color.Transparent
         Me.Main1.BackgroundImage = CType(resources.GetObject("Main1.BackgroundImage"), System.Drawing.Image)
-        Me.Main1.ContextMenu = Me.MainMenu
+        Me.Main1.ContextMenu = Me.MainNodeMenu
         Me.Main1.Dock = CType(resources.GetObject("Main1.Dock"), System.Windows.Forms.DockStyle)
         Me.Main1.Enabled = CType(resources.GetObject("Main1.Enabled"), Boolean)
         Me.Main1.Font = CType(resources.GetObject("Main1.Font"), System.Drawing.Font)
@@ -1224,10 +1224,10 @@ Partial Public Class frmMain
         Me.Main1.Text = resources.GetString("Main1.Text")
         Me.Main1.Visible = CType(resources.GetObject("Main1.Visible"), Boolean)
         '
-        'MainMenu
+        'MainNodeMenu
         '
-        Me.MainMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem28})
-        Me.MainMenu.RightToLeft = CType(resources.GetObject("MainMenu.RightToLeft"), System.Windows.Forms.RightToLeft)
+        Me.MainNodeMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem28})
+        Me.MainNodeMenu.RightToLeft = CType(resources.GetObject("MainNodeMenu.RightToLeft"), System.Windows.Forms.RightToLeft)
         '
         'MenuItem28
         '

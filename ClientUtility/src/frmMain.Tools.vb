@@ -4,7 +4,7 @@ Imports Microsoft.Win32
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Forms Designer generated code "
+#Region " Status Drawing, Links and Menus "
 
     Private Function DrawStatusPie(ByVal gr As Graphics, ByVal x As Single, ByVal y As Single, ByVal w As Single)
         ' This guards the divisions by numtools below. With no tools, the percentage, the tool
@@ -555,7 +555,6 @@ Partial Public Class frmMain
         Dim temphour As String = Hour(Now)
         Dim tempminute As String = Minute(Now)
         Dim tempseconds As String = Second(Now)
-        Dim mydate As String
 
         If Len(tempmonth) < 2 Then
             tempmonth = "0" & tempmonth
@@ -577,9 +576,7 @@ Partial Public Class frmMain
         If Len(tempseconds) < 2 Then
             tempseconds = "0" & tempseconds
         End If
-        mydate = tempyear & "-" & tempmonth & "-" & tempday & " " & temphour & ":" & tempminute & ":" & tempseconds
-
-        retDate = mydate
+        retDate = tempyear & "-" & tempmonth & "-" & tempday & " " & temphour & ":" & tempminute & ":" & tempseconds
     End Function
 
 #End Region

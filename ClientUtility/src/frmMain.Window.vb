@@ -190,7 +190,7 @@ Partial Public Class frmMain
 
         ' Called directly so labels, addresses and tray text are filled before the first timer
         ' tick.
-        Timer1_Tick(sender, e)
+        InterfaceTimer_Tick(sender, e)
 
         WriteLogEntry("Client Utility Started", EventLogEntryType.Information)
         UpdatePinging()
@@ -282,7 +282,7 @@ Partial Public Class frmMain
     End Sub
 
     Public balloonreason As balloon_reason_click = balloon_reason_click.noclicking
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles InterfaceTimer.Tick
+    Private Sub InterfaceTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles InterfaceTimer.Tick
 
         If Me.Visible Then
             Label1.Visible = True
@@ -309,9 +309,6 @@ Partial Public Class frmMain
         End If
 
 
-        Dim softkey As String = "Software\Cyrania Computers\"
-
-
         ' 65535 is the fallback when a value is missing. Painting treats only 255 as red, so a
         ' missing status on an enabled tool draws lime.
         s_filescanner = pRegistry.ReadRegValue("FileScanner Status", 65535)
@@ -331,10 +328,8 @@ Partial Public Class frmMain
         Dim templist As System.Net.IPAddress() = MyList.AddressList
         Dim c As Integer
         For c = 0 To templist.GetUpperBound(0)
-            ' This local array reuses the name of the tray icon field only inside the loop. The
-            ' bTI on the tray-text line after the loop is the NotifyIcon again.
-            Dim bTI As String() = Split(templist(c).ToString, " ")
-            If StrComp(Microsoft.VisualBasic.Left(bTI(0), 1), "0") <> 0 Then
+            Dim parts As String() = Split(templist(c).ToString, " ")
+            If StrComp(Microsoft.VisualBasic.Left(parts(0), 1), "0") <> 0 Then
                 ' Only the first entry of the address list can become MyIP, and only without an
                 ' override. If that first entry starts with "0", MyIP keeps its earlier value.
                 If c = 0 And StrComp(OverideIP, "") = 0 Then

@@ -25,11 +25,7 @@ Partial Public Class frmMain
 #End Region
 #Region " Menu Items "
     Private numtools As Integer
-    ''' <summary>
-    ''' Despite its name, this field is a ContextMenu. The form's menu bar is MainMenu1, further
-    ''' down.
-    ''' </summary>
-    Friend WithEvents MainMenu As System.Windows.Forms.ContextMenu
+    Friend WithEvents MainNodeMenu As System.Windows.Forms.ContextMenu
 
     ''' <summary>
     ''' The gateway and the internet checks each keep a matching display string, target address and
@@ -71,7 +67,7 @@ Partial Public Class frmMain
 #Region " Window Functions "
 
     Public nms As Boolean
-    Private tempicon As String
+    Private lastreason As String
 #End Region
     Friend WithEvents Tool1 As System.Windows.Forms.PictureBox
     Friend WithEvents Tool2 As System.Windows.Forms.PictureBox

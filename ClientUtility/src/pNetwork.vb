@@ -10,7 +10,6 @@ Module pNetwork
         ' A failed call writes no name, so there is none to show.
         If sRet = 0 Then Return ""
         ' The name is the text before the first null the call writes into the buffer.
-        Dim sUser As String = sBuffer.Substring(0, sBuffer.IndexOf(Chr(0)))
-        Return (sUser)
+        Return sBuffer.Substring(0, sBuffer.IndexOf(Chr(0)))
     End Function
 End Module

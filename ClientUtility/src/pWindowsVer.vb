@@ -4,20 +4,20 @@ Module pWindowsVer
         Dim os As System.OperatingSystem
         ' Any case not listed below, such as NT major 6, keeps this text.
         Dim WinVer As String = "Unknown Windows Version"
-        Dim v_intMino, v_intRevs As Integer
+        Dim minor, revision As Integer
         os = Environment.OSVersion
 
-        ' Platform 1 is Win32Windows, the 95, 98 and Me line; 2 is Win32NT.
+        ' Win32Windows is the 95, 98 and Me line.
         Select Case os.Platform
-            Case 1
-                v_intMino = os.Version.Minor
+            Case PlatformID.Win32Windows
+                minor = os.Version.Minor
                 ' In the 95 line the minor version tells the releases apart: 0, 10 or 90.
-                Select Case v_intMino
+                Select Case minor
                     Case 0
                         WinVer = "Windows 95"
                     Case 10
-                        v_intRevs = os.Version.Revision
-                        If v_intRevs.ToString = "2222A" Then
+                        revision = os.Version.Revision
+                        If revision.ToString = "2222A" Then
                             WinVer = "Windows 98 Second Edition"
                         Else
                             WinVer = "Windows 98"
@@ -25,7 +25,7 @@ Module pWindowsVer
                     Case 90
                         WinVer = "Windows Me"
                 End Select
-            Case 2
+            Case PlatformID.Win32NT
                 ' NT majors 3 and 4 map directly; major 5 is split by minor version.
                 Select Case os.Version.Major
                     Case 4
@@ -51,7 +51,7 @@ Module pWindowsVer
     Public Function IsNTPlus() As Boolean
         Dim os As System.OperatingSystem
         ' Starting False means NT majors below 3 and every other platform return False.
-        Dim StrCurVer As Boolean = False
+        Dim ntplus As Boolean = False
         os = Environment.OSVersion
         'Windows 2000 = NT 5.0
         'Windows XP = NT 5.1
@@ -59,35 +59,35 @@ Module pWindowsVer
         Select Case os.Platform
 
 
-            Case 2
+            Case PlatformID.Win32NT
                 Select Case os.Version.Major
                     Case 4
-                        StrCurVer = True
+                        ntplus = True
                     Case 3
-                        StrCurVer = True
+                        ntplus = True
                     Case 5
 
 
                         ' Every minor of major 5 gives True, including those beyond 2.
                         If os.Version.Minor = 0 Then
-                            StrCurVer = True
+                            ntplus = True
                         ElseIf os.Version.Minor = 1 Then
-                            StrCurVer = True
+                            ntplus = True
                         ElseIf os.Version.Minor = 2 Then
-                            StrCurVer = True
+                            ntplus = True
                         Else
-                            StrCurVer = True
+                            ntplus = True
                         End If
 
                     ' Any NT major above 5 also counts as NT.
                     Case Is > 5
-                        StrCurVer = True
+                        ntplus = True
 
                 End Select
             Case Else
-                StrCurVer = False
+                ntplus = False
         End Select
-        Return StrCurVer
+        Return ntplus
     End Function
 
 End Module

@@ -272,7 +272,7 @@ Public Class ClientUtilityTests
         form.PingInternet = "no..such-host"
         CallPrivate("UpdatePinging")
         Assert.Same(Brushes.Red, PrivateField("s_internet").GetValue(form))
-        Assert.Equal("err", PrivateField("tempicon").GetValue(form))
+        Assert.Equal("err", PrivateField("lastreason").GetValue(form))
         Assert.False(PrivateField("online").GetValue(form))
         Assert.Equal(frmMain.balloon_reason_click.noclicking, form.balloonreason)
 
@@ -280,7 +280,7 @@ Public Class ClientUtilityTests
         form.PingGateway = "no..such-host"
         form.PingInternet = "localhost"
         CallPrivate("UpdatePinging")
-        Assert.Equal("ok", PrivateField("tempicon").GetValue(form))
+        Assert.Equal("ok", PrivateField("lastreason").GetValue(form))
         Assert.True(PrivateField("online").GetValue(form))
         Assert.Same(mLockOKIcon, form.bTI.Icon)
     End Sub

@@ -28,7 +28,7 @@ namespace PRISALIX
 	/// which advises a sink on the component's __SMTPSession connection point.
 	/// </summary>
 	[ComEventInterface(typeof(__SMTPSession), typeof(__SMTPSession_EventProvider))]
-	[TypeLibType((short)0x0010)]
+	[TypeLibType(TypeLibTypeFlags.FHidden)]
 	[ComVisible(false)]
 	public interface __SMTPSession_Event
 	{
@@ -55,12 +55,12 @@ namespace PRISALIX
 		public __SMTPSession_ConnectSMTPEventHandler m_ConnectSMTPDelegate;
 		public int m_dwCookie;
 		/// <summary>
-		/// The Description string is marshalled in and out, so whatever a handler assigns to b is
+		/// The Description string is marshalled in and out, so whatever a handler assigns to it is
 		/// returned to the component.
 		/// </summary>
-		public void ErrorSMTP(short a, ref string b)
+		public void ErrorSMTP(short Number, ref string Description)
 		{
-			if (m_ErrorSMTPDelegate != null) m_ErrorSMTPDelegate( a,  ref  b );
+			if (m_ErrorSMTPDelegate != null) m_ErrorSMTPDelegate( Number,  ref  Description );
 		}
 
 		public void CloseSMTP()
@@ -339,7 +339,7 @@ namespace PRISALIX
 	[ClassInterfaceAttribute(ClassInterfaceType.None)]
 	[Guid("BB81FA79-DCD7-48A6-A710-A85BD5ED9640")]
 	[ComSourceInterfaces("PRISALIX.__SMTPSession\0\0")]
-	[System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 	[ComImport]
 	public class SMTPSessionClass : _SMTPSession, SMTPSession,__SMTPSession_Event
 	{
@@ -368,7 +368,7 @@ namespace PRISALIX
 
 	#region SMTPSession Interface
 	[Guid("57506911-EDA2-4815-810B-7C55A685DA51")]
-	[InterfaceType((short)2)]
+	[InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
 	public interface SMTPSession :_SMTPSession
 	{
 	}
@@ -377,7 +377,7 @@ namespace PRISALIX
 	#region _SMTPSession Interface
 
 	[Guid("57506911-EDA2-4815-810B-7C55A685DA51")]
-	[TypeLibType((short)4304)]
+	[TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
 	[ComImport]
 	public interface _SMTPSession
 	{
@@ -392,8 +392,8 @@ namespace PRISALIX
 	}
 
 	[Guid("A34B63B9-8FD8-4004-BED1-4E6E587B5175")]
-	[InterfaceType((short)2)]
-	[TypeLibType((short)4240)]
+	[InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
+	[TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable)]
 	[ComImport]
 	public interface __SMTPSession
 	{

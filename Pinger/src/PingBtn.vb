@@ -106,22 +106,22 @@ Public Class PingBtn
         Dim gb As New System.Drawing.Drawing2D.LinearGradientBrush(rctnew, clrInt, clrFinal, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
         g.FillRectangle(gb, rctnew)
         gb.Dispose()
-        dy = CSng(5)
+        dy = 5
         ' Text starts right of Panel1 with the same gap as on its left: 8*2 + 40 = 56.
         dx = Me.Panel1.Left * 2 + Me.Panel1.Width
 
-        Dim boldFont As New Font("Arial", CSng(14), FontStyle.Bold, GraphicsUnit.Point)
+        Dim boldFont As New Font("Arial", 14, FontStyle.Bold, GraphicsUnit.Point)
         g.DrawString(Me._iplocation, boldFont, System.Drawing.SystemBrushes.ControlText, dx, dy)
         dy = dy + boldFont.Height + 2
         boldFont.Dispose()
-        Dim i As Integer = 0
-        Dim y As Integer = 0
+        Dim successes As Integer = 0
+        Dim failures As Integer = 0
         ' A Nothing array makes UBound raise, leaving its count at 0.
         On Error Resume Next
-        i = UBound(_good) + 1
-        y = UBound(_bad) + 1
+        successes = UBound(_good) + 1
+        failures = UBound(_bad) + 1
         On Error GoTo 0
-        g.DrawString("Success:  " & CStr(i) & "     Failure:  " & CStr(y), Me.Font, SystemBrushes.ControlText, dx + 3, dy)
+        g.DrawString("Success:  " & successes & "     Failure:  " & failures, Me.Font, SystemBrushes.ControlText, dx + 3, dy)
         dy = dy + Me.Font.Height + 2
         g.DrawString(Me._lastping, Me.Font, Brushes.Black, dx + 3, dy)
         If Me.hasfocus Then

@@ -216,11 +216,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ReportProblemLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ReportProblemLink.LinkClicked
-        RecordanError(sender, e)
+        RecordAnError(sender, e)
     End Sub
 
     Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
-        RecordanError(sender, e)
+        RecordAnError(sender, e)
     End Sub
 
     Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
@@ -252,7 +252,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub MenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem15.Click
-        RecordanError(sender, e)
+        RecordAnError(sender, e)
     End Sub
 
     Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click

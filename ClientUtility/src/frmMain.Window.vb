@@ -110,7 +110,7 @@ Partial Public Class frmMain
             Dim c As Integer = 0
 
             ReDim Preserve mnuItem(c)
-            mnuItem(c) = New MenuItem("Record an Error", AddressOf RecordanError)
+            mnuItem(c) = New MenuItem("Record an Error", AddressOf RecordAnError)
             mnuItem(c).DefaultItem = True
             c += 1
 

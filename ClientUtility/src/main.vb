@@ -20,7 +20,7 @@ Friend Module Module1
             Shell("""" & Application.StartupPath & "\customersupport.exe""", 1, False, 30)
         End If
     End Sub
-    Public Sub RecordanError(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub RecordAnError(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(Application.StartupPath & "\tools\reportproblem.exe") Then
             Shell("""" & Application.StartupPath & "\tools\reportproblem.exe""", 1, False, 30)
         End If

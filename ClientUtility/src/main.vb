@@ -17,18 +17,18 @@ Friend Module Module1
 
     Public Sub ContactSupport(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(Application.StartupPath & "\customersupport.exe") Then
-            Shell("""" & Application.StartupPath & "\customersupport.exe""", 1, False, 30)
+            Shell("""" & Application.StartupPath & "\customersupport.exe""", AppWinStyle.NormalFocus, False, 30)
         End If
     End Sub
     Public Sub RecordAnError(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(Application.StartupPath & "\tools\reportproblem.exe") Then
-            Shell("""" & Application.StartupPath & "\tools\reportproblem.exe""", 1, False, 30)
+            Shell("""" & Application.StartupPath & "\tools\reportproblem.exe""", AppWinStyle.NormalFocus, False, 30)
         End If
     End Sub
 
     Public Sub EmergencyTools(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(Application.StartupPath & "\maintenance.exe") Then
-            Shell("""" & Application.StartupPath & "\maintenance.exe""", 1, False, 30)
+            Shell("""" & Application.StartupPath & "\maintenance.exe""", AppWinStyle.NormalFocus, False, 30)
         End If
     End Sub
 
@@ -50,66 +50,66 @@ Friend Module Module1
 
     Public Sub ReRegister(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(Application.StartupPath & "\register.exe") Then
-            Shell("""" & Application.StartupPath & "\register.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+            Shell("""" & Application.StartupPath & "\register.exe"" / /regpath=" & pRegistry.sRegPath, AppWinStyle.NormalFocus, False, 30)
         End If
     End Sub
 
     Public Sub Update(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(Application.StartupPath & "\update.exe") Then
-            Shell("""" & Application.StartupPath & "\update.exe""", 1, False, 30)
+            Shell("""" & Application.StartupPath & "\update.exe""", AppWinStyle.NormalFocus, False, 30)
         End If
     End Sub
     Public Sub LaunchCyraniaISP(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(Application.StartupPath & "\tools\ispdialer.exe") Then
-            Shell("""" & Application.StartupPath & "\tools\ispdialer.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+            Shell("""" & Application.StartupPath & "\tools\ispdialer.exe"" / /regpath=" & pRegistry.sRegPath, AppWinStyle.NormalFocus, False, 30)
         End If
     End Sub
     Public Sub LaunchInterview(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(Application.StartupPath & "\tools\interview.exe") Then
-            Shell("""" & Application.StartupPath & "\tools\interview.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+            Shell("""" & Application.StartupPath & "\tools\interview.exe"" / /regpath=" & pRegistry.sRegPath, AppWinStyle.NormalFocus, False, 30)
         End If
     End Sub
     Public Sub LaunchPCReport(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(Application.StartupPath & "\tools\pcreport.exe") Then
-            Shell("""" & Application.StartupPath & "\tools\pcreport.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+            Shell("""" & Application.StartupPath & "\tools\pcreport.exe"" / /regpath=" & pRegistry.sRegPath, AppWinStyle.NormalFocus, False, 30)
         End If
     End Sub
     Public Sub LaunchCustomerSupport(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(Application.StartupPath & "\customersupport.exe") Then
-            Shell("""" & Application.StartupPath & "\customersupport.exe""", 1, False, 30)
+            Shell("""" & Application.StartupPath & "\customersupport.exe""", AppWinStyle.NormalFocus, False, 30)
         End If
     End Sub
     Public Sub LaunchFileScanner(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(Application.StartupPath & "\tools\filescanner.exe") Then
-            Shell("""" & Application.StartupPath & "\tools\filescanner.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+            Shell("""" & Application.StartupPath & "\tools\filescanner.exe"" / /regpath=" & pRegistry.sRegPath, AppWinStyle.NormalFocus, False, 30)
         End If
     End Sub
 
     Public Sub LaunchUGMon(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(Application.StartupPath & "\tools\ugmon.exe") Then
-            Shell("""" & Application.StartupPath & "\tools\ugmon.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+            Shell("""" & Application.StartupPath & "\tools\ugmon.exe"" / /regpath=" & pRegistry.sRegPath, AppWinStyle.NormalFocus, False, 30)
         End If
     End Sub
 
     Public Sub LaunchEventLogMon(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(Application.StartupPath & "\tools\eventlogmon.exe") Then
-            Shell("""" & Application.StartupPath & "\tools\eventlogmon.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+            Shell("""" & Application.StartupPath & "\tools\eventlogmon.exe"" / /regpath=" & pRegistry.sRegPath, AppWinStyle.NormalFocus, False, 30)
         End If
     End Sub
     Public Sub LaunchProcMon(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(Application.StartupPath & "\tools\procmon.exe") Then
-            Shell("""" & Application.StartupPath & "\tools\procmon.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+            Shell("""" & Application.StartupPath & "\tools\procmon.exe"" / /regpath=" & pRegistry.sRegPath, AppWinStyle.NormalFocus, False, 30)
         End If
     End Sub
     Public Sub LaunchRegMon(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(Application.StartupPath & "\tools\regmon.exe") Then
-            Shell("""" & Application.StartupPath & "\tools\regmon.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+            Shell("""" & Application.StartupPath & "\tools\regmon.exe"" / /regpath=" & pRegistry.sRegPath, AppWinStyle.NormalFocus, False, 30)
         End If
     End Sub
 
     Public Sub LaunchPortMon(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If System.IO.File.Exists(Application.StartupPath & "\tools\portmon.exe") Then
-            Shell("""" & Application.StartupPath & "\tools\portmon.exe"" / /regpath=" & pRegistry.sRegPath, 1, False, 30)
+            Shell("""" & Application.StartupPath & "\tools\portmon.exe"" / /regpath=" & pRegistry.sRegPath, AppWinStyle.NormalFocus, False, 30)
         End If
     End Sub
     Function ReadSettings(ByVal fm As frmMain)
